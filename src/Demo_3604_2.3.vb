@@ -36,6 +36,29 @@ Partial Public Class Demo_3604_2
 
   End Sub
 
+  Private Sub ReadDevSetpoint(ByVal devnum As Int32)
+    ' show the supply's present setpoint and output state on the slot's controls
+    Dim errcode As Int32
+    Dim data As Double
+    Dim rawdata As Int32
+    Dim enable As Int32
+
+    If sysdev_list(devnum).valid = 0 Then Exit Sub
+
+    errcode = c3600.C3600_GetOutput(0, sysdev_list(devnum).dev.devtype, sysdev_list(devnum).dev.type_index, data, rawdata, enable, -1)
+
+    ' init keeps chkOutputEnableChanged from sending the state straight back.
+    init = init + 1
+    sysdev_list(devnum).cb_outen.Checked = (enable <> 0)
+    init = init - 1
+
+    If (sysdev_list(devnum).dev.setpoint_type = c3600.SIGTYPE.AMPS) Then
+      data = data * AMP2SCROLL_BAR_RANGE
+    End If
+    SetpointScrollValue(devnum) = CInt(data)
+
+  End Sub
+
   Private Sub TmrScrollIdle_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmrScrollIdle.Tick
     '
     ' This timer pops when the scroll bar goes forever idle after being pushed.  This gives
