@@ -24,6 +24,9 @@ Friend Class Harness
 
     Public ReadOnly Form As Demo_3604_2.Demo_3604_2
     Private ReadOnly systemFile As String = Path.GetTempFileName()
+    ' Presses away a message box that no test answers, so that an unexpected one fails its test
+    ' instead of hanging the run.
+    Private WithEvents Guard As New Timer With {.Interval = 5000}
 
     ''' <summary>With systemText Nothing, C3600_SYSTEM is left unset.</summary>
     Public Sub New(Optional systemText As String = TwoClusters)
@@ -32,6 +35,13 @@ Friend Class Harness
         Form = New Demo_3604_2.Demo_3604_2()
         Form.Show()
         Application.DoEvents()
+        Guard.Start()
+    End Sub
+
+    Private Sub Guard_Tick(sender As Object, e As EventArgs) Handles Guard.Tick
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.GetType().Name = "MessageBoxForm").ToList()
+            f.Controls.OfType(Of Button)().First().PerformClick()
+        Next
     End Sub
 
     Public Sub Open()
@@ -72,6 +82,7 @@ Friend Class Harness
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Guard.Dispose()
         Form.Close()
         Form.Dispose()
         Application.DoEvents()

@@ -4,6 +4,16 @@ Imports Demo_3604_2.c3600
 Public Class JobTests
 
     <Fact>
+    Public Sub ProgramStartsAndStaysUp()
+        Dim exe = GetType(Demo_3604_2.Demo_3604_2).Assembly.Location
+        Using p = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
+            Dim exited = p.WaitForExit(4000)
+            If Not exited Then p.Kill()
+            Assert.False(exited, "the program ended at start")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StartListsPortsAndDisablesGroups()
         Using h As New Harness()
             Dim ports = System.IO.Ports.SerialPort.GetPortNames().OrderBy(Function(p) p).ToList()

@@ -46,6 +46,9 @@ Public Class RuleTests
             dev = New DEVLIST With {.lasti = 1.0, .lastdi1 = 0.5}
             Assert.Equal(0.01, Corona(h, dev, 0.5), 12)
             Assert.Equal(-0.05, dev.lastdi1, 12)
+            dev = New DEVLIST With {.lasti = 1.0, .lastdi1 = -0.5}
+            Assert.Equal(0.04, Corona(h, dev, 2.0), 12)
+            Assert.Equal(0.2, dev.lastdi1, 12)
         End Using
     End Sub
 
