@@ -108,9 +108,9 @@ static int load_system(void)
 
 static DEVICE *find_device(int devtype, int type_index)
 {
+    if (devtype == DEVTYPE_NONE) return NULL;
     for (int i = 0; i < num_devs; i++)
-        if (devtype != DEVTYPE_NONE && devs[i].cfg.devtype == devtype &&
-            devs[i].cfg.type_index == type_index)
+        if (devs[i].cfg.devtype == devtype && devs[i].cfg.type_index == type_index)
             return &devs[i];
     return NULL;
 }

@@ -72,10 +72,6 @@ Friend Class Harness
         Return GetType(Demo_3604_2.Demo_3604_2).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
     End Function
 
-    Public Sub SetField(name As String, value As Object)
-        GetType(Demo_3604_2.Demo_3604_2).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Form, value)
-    End Sub
-
     ''' <summary>Calls a private member of the form; ByRef arguments come back in args.</summary>
     Public Function CallPrivate(name As String, ParamArray args() As Object) As Object
         Return GetType(Demo_3604_2.Demo_3604_2).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, args)

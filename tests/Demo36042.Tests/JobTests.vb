@@ -122,7 +122,7 @@ Public Class JobTests
             Assert.Equal(Tuple.Create(1.2345, 1), Harness.Output(DEVTYPE.FILAMENT, 0))
             ' Only the last bar moved is sent.
             Assert.Equal(1500.0, Harness.Output(DEVTYPE.ACCELERATOR, 0).Item1)
-            h.Form.scrollSetpoint_A_0.Value = 2000 + 1
+            h.Form.scrollSetpoint_A_0.Value = 2001
             h.PumpUntil(Function() Harness.Output(DEVTYPE.ACCELERATOR, 0).Item1 = 2001)
             Assert.Equal(Tuple.Create(2001.0, 1), Harness.Output(DEVTYPE.ACCELERATOR, 0))
         End Using
