@@ -275,6 +275,10 @@ Partial Public Class Demo_3604_2
 						fwversion = fwversion & "-"
 					End If
 
+					' A log left on from before Open has lost its file name above; NewLog takes it to
+					' LogToFile's empty-name check, which ends it.
+					sysdev_list(devnum).NewLog = True
+
 					ReadDevSetpoint(devnum)
 
 					' Any idle-timer start still pending is cancelled before the setpoint is
@@ -695,8 +699,7 @@ Partial Public Class Demo_3604_2
 			init = init - 1
 
 			' AMPS need to be brought into range
-			If sysdev_list(devnum).dev.setpoint_type = c3600.SIGTYPE.AMPS Then value = CInt(value / AMP2SCROLL_BAR_RANGE)
-			sysdev_list(devnum).LblSetpoint.Text = value.ToString
+			sysdev_list(devnum).LblSetpoint.Text = IIf(sysdev_list(devnum).dev.setpoint_type = c3600.SIGTYPE.AMPS, value / AMP2SCROLL_BAR_RANGE, value).ToString
 		End Set
 	End Property
 

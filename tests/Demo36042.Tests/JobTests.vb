@@ -48,6 +48,7 @@ Public Class JobTests
             Assert.Equal("1500", f.LblSetpoint_A_0.Text)
             Assert.True(f.chkOutputEnable_A_0.Checked)
             Assert.Equal(25000, f.scrollSetpoint_F_0.Value)
+            Assert.Equal("2.5", f.LblSetpoint_F_0.Text)
             Assert.True(f.chkOutputEnable_F_0.Checked)
             Assert.False(f.chkOutputEnable_B_0.Checked)
             Assert.Equal(Tuple.Create(1500.0, 1), Harness.Output(DEVTYPE.ACCELERATOR, 0))
@@ -189,6 +190,36 @@ Public Class JobTests
                 Dim cancel As New DialogAnswer("Cancel")
                 h.Form.cb_Log_B_0.Checked = True
                 Assert.False(h.Form.cb_Log_B_0.Checked)
+            End Using
+        Finally
+            File.Delete(logFile)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LogLeftOnAcrossCloseAndOpenEndsAsAnEmptyNameEndsIt()
+        Dim logFile = Path.GetTempFileName()
+        File.Delete(logFile)
+        Try
+            Using h As New Harness()
+                h.Open()
+                Dim dialog As New DialogAnswer("OK", Sub(d)
+                                                         d.ChkEnableLog.Checked = True
+                                                         d.TxtLogfileName.Text = logFile
+                                                         d.TicksPerLog.Text = "1"
+                                                     End Sub)
+                h.Form.cb_Log_A_0.Checked = True
+                h.PumpUntil(Function() File.Exists(logFile) AndAlso File.ReadAllLines(logFile).Length >= 2)
+                h.Form.BtnOpenCloseSys.PerformClick()
+                Dim written = File.ReadAllLines(logFile)
+                h.Open()
+                h.Form.TmrMonitor.Stop()
+                ' Past the 200 ticks per log that Open sets.
+                For i = 1 To 201
+                    h.CallPrivate("TmrMonitor_Tick", h.Form.TmrMonitor, EventArgs.Empty)
+                Next
+                Assert.False(h.Form.cb_Log_A_0.Checked)
+                Assert.Equal(written, File.ReadAllLines(logFile))
             End Using
         Finally
             File.Delete(logFile)
