@@ -167,6 +167,17 @@ Public Class JobTests
         End Using
     End Sub
 
+    ''' <summary>Ticks Accelerator 1's Log box, answers setup_log with logFile and ticksPerLog, and waits for lines lines.</summary>
+    Private Shared Sub StartLog(h As Harness, logFile As String, ticksPerLog As String, lines As Integer)
+        Dim dialog As New DialogAnswer("OK", Sub(d)
+                                                 d.ChkEnableLog.Checked = True
+                                                 d.TxtLogfileName.Text = logFile
+                                                 d.TicksPerLog.Text = ticksPerLog
+                                             End Sub)
+        h.Form.cb_Log_A_0.Checked = True
+        h.PumpUntil(Function() File.Exists(logFile) AndAlso File.ReadAllLines(logFile).Length >= lines)
+    End Sub
+
     <Fact>
     Public Sub LogWritesHeaderAndAveragedLines()
         Dim logFile = Path.GetTempFileName()
@@ -174,13 +185,7 @@ Public Class JobTests
         Try
             Using h As New Harness()
                 h.Open()
-                Dim dialog As New DialogAnswer("OK", Sub(d)
-                                                         d.ChkEnableLog.Checked = True
-                                                         d.TxtLogfileName.Text = logFile
-                                                         d.TicksPerLog.Text = "3"
-                                                     End Sub)
-                h.Form.cb_Log_A_0.Checked = True
-                h.PumpUntil(Function() File.Exists(logFile) AndAlso File.ReadAllLines(logFile).Length >= 3)
+                StartLog(h, logFile, "3", 3)
                 h.Form.cb_Log_A_0.Checked = False
                 Dim lines = File.ReadAllLines(logFile)
                 Assert.EndsWith("3 times averaged, 0seconds period", lines(0))
@@ -203,13 +208,7 @@ Public Class JobTests
         Try
             Using h As New Harness()
                 h.Open()
-                Dim dialog As New DialogAnswer("OK", Sub(d)
-                                                         d.ChkEnableLog.Checked = True
-                                                         d.TxtLogfileName.Text = logFile
-                                                         d.TicksPerLog.Text = "1"
-                                                     End Sub)
-                h.Form.cb_Log_A_0.Checked = True
-                h.PumpUntil(Function() File.Exists(logFile) AndAlso File.ReadAllLines(logFile).Length >= 2)
+                StartLog(h, logFile, "1", 2)
                 h.Form.BtnOpenCloseSys.PerformClick()
                 Dim written = File.ReadAllLines(logFile)
                 h.Open()
