@@ -297,7 +297,7 @@ Partial Public Class Demo_3604_2
 
 		' Reached when opening or reading the system configuration fails; status holds the failing
 		' code.
-		MsgBox("Error opening system: (" & CStr(status) & ") " & c3600.C3600_GetErrorString(status), MsgBoxStyle.Exclamation, "Error")
+		MsgBox("Error opening system: (" & CStr(status) & ") " & Runtime.InteropServices.Marshal.PtrToStringAnsi(c3600.C3600_GetErrorString(status)), MsgBoxStyle.Exclamation, "Error")
 		Return False
 	End Function
 
@@ -320,7 +320,7 @@ Partial Public Class Demo_3604_2
 	Private Sub OpenCloseSystem(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOpenCloseSys.Click
 		ActiveButton(BtnOpenCloseSys, True)
 		If BtnOpenCloseSys.Text = "Open" Then
-			If Not OpenSystem() Then BtnOpenCloseSys.Text = "Close"
+			If Not OpenSystem() Then CloseSystem()
 		Else
 			CloseSystem()
 		End If
@@ -400,8 +400,8 @@ Partial Public Class Demo_3604_2
 			If response = MsgBoxResult.Ok Then
 				sysdev_list(devnum).EnableLog = frm.ChkEnableLog.Checked
 				sysdev_list(devnum).TxtLogfileName = frm.TxtLogfileName.Text
-				' CInt throws InvalidCastException if the text is not numeric.
-				sysdev_list(devnum).TicksPerLog = CInt(frm.TicksPerLog.Text)
+				' Text that is not a number keeps the previous value.
+				If IsNumeric(frm.TicksPerLog.Text) Then sysdev_list(devnum).TicksPerLog = CInt(frm.TicksPerLog.Text)
 
 				If (frm.ChkEnableLog.Checked) Then
 					' NewLog makes the next LogToFile call check the file header and zero the
@@ -419,6 +419,7 @@ Partial Public Class Demo_3604_2
 		Else
 			sysdev_list(devnum).EnableLog = False
 		End If
+		frm.Dispose()
 	End Sub
 
 #Region "LOG FILE TO DISK"
@@ -477,14 +478,14 @@ Partial Public Class Demo_3604_2
 		sysdev_list(devnum).log_Amps = sysdev_list(devnum).log_Amps + Amps
 		sysdev_list(devnum).log_DegC = sysdev_list(devnum).log_DegC + DegC
 
-		' One line is written every TicksPerLog calls; with TicksPerLog below 1 a line is written
-		' every call, divided by that value.
+		' One line is written every TicksPerLog calls, with TicksPerLog below 1 every call; the sums
+		' are divided by the tickcnt + 1 readings they hold.
 		If sysdev_list(devnum).tickcnt < (sysdev_list(devnum).TicksPerLog - 1) Then
 			sysdev_list(devnum).tickcnt = sysdev_list(devnum).tickcnt + 1
 		Else
-			meanVoltage = sysdev_list(devnum).log_Volts / sysdev_list(devnum).TicksPerLog
-			meanAmp = sysdev_list(devnum).log_Amps / sysdev_list(devnum).TicksPerLog
-			meanDegC = sysdev_list(devnum).log_DegC / sysdev_list(devnum).TicksPerLog
+			meanVoltage = sysdev_list(devnum).log_Volts / (sysdev_list(devnum).tickcnt + 1)
+			meanAmp = sysdev_list(devnum).log_Amps / (sysdev_list(devnum).tickcnt + 1)
+			meanDegC = sysdev_list(devnum).log_DegC / (sysdev_list(devnum).tickcnt + 1)
 			LogString = String.Format("{0,10:#.##} {1,12:#.#########}", meanVoltage, meanAmp)
 
 			LogLine(LogString, sysdev_list(devnum).TxtLogfileName)
@@ -647,8 +648,8 @@ Partial Public Class Demo_3604_2
 
 				End If
 
-				' Corona indication for enabled accelerator outputs
-				If devconfig.devtype = c3600.DEVTYPE.ACCELERATOR And sysdev_list(devnum).cb_outen.Checked Then
+				' Corona indication for enabled accelerator outputs, from this device's own readings
+				If sysdev_list(devnum).cb_meteren.Checked And devconfig.devtype = c3600.DEVTYPE.ACCELERATOR And sysdev_list(devnum).cb_outen.Checked Then
 					If CORONA_BY_VOLTAGE Then
 						' Volts are scaled by 100 and amps by 1e9, then clamped to 0..1000;
 						' ProgressBar.Value throws if given a value outside its Minimum..Maximum,

@@ -33,6 +33,7 @@ Partial Public Class Demo_3604_2
     End If
 
     errcode = c3600.C3600_SetOutput(0, setpoint_type, type_index, setpoint, bitstring, -1)
+    If errcode <> 0 Then MsgBox("Error setting output: (" & CStr(errcode) & ") " & Runtime.InteropServices.Marshal.PtrToStringAnsi(c3600.C3600_GetErrorString(errcode)), MsgBoxStyle.Exclamation, "Error")
 
   End Sub
 

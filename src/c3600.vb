@@ -118,13 +118,13 @@ Module c3600
     Declare Function C3600_SysReset Lib "c3600.dll" Alias "C3600_SysReset" (ByVal sysid As Int32, ByVal hard As Int32, ByVal maxtime As Int32) As Int32
 
     Declare Function C3600_GetAlarm Lib "c3600.dll" Alias "C3600_GetAlarm" (ByVal sysid As Int32, ByRef alarm As Int32, ByVal maxtime As Int32) As Int32
-    Declare Function C3600_GetErrorString Lib "c3600.dll" Alias "C3600_GetErrorString" (ByVal errcode As Int32) As String
+    Declare Function C3600_GetErrorString Lib "c3600.dll" Alias "C3600_GetErrorString" (ByVal errcode As Int32) As IntPtr
 
     ' Funciones De Puerto
     Declare Function C3600_ReadPort Lib "c3600.dll" Alias "C3600_ReadPort" (ByVal sysid As Int32, ByVal devaddr As Int32, ByRef buf As Byte, ByRef nbytes As Int32, ByVal maxtime As Int32) As Int32
     Declare Function C3600_WritePort Lib "c3600.dll" Alias "C3600_WritePort" (ByVal sysid As Int32, ByVal devaddr As Int32, ByRef buf As Byte, ByRef nbytes As Int32, ByVal maxtime As Int32) As Int32
 
-    Declare Function C3600_GetEEPROM Lib "c3600.dll" Alias "C3600_GetEEPROM" (ByVal sysid As Int32, ByVal devaddr As Int32, ByVal eeaddr As Int32, ByVal data As Byte, ByVal maxtime As Int32) As Int32
+    Declare Function C3600_GetEEPROM Lib "c3600.dll" Alias "C3600_GetEEPROM" (ByVal sysid As Int32, ByVal devaddr As Int32, ByVal eeaddr As Int32, ByRef data As Byte, ByVal maxtime As Int32) As Int32
     Declare Function C3600_SetEEPROM Lib "c3600.dll" Alias "C3600_SetEEPROM" (ByVal sysid As Int32, ByVal devaddr As Int32, ByVal eeaddr As Int32, ByVal value As Int32, ByVal maxtime As Int32) As Int32
 
     Declare Function C3600_SetDevConfig Lib "c3600.dll" Alias "C3600_SetDevConfig" (ByVal sysid As Int32, ByVal devnum As Int32, ByRef cfg As DEV_CONFIG, ByVal maxtime As Int32) As Int32

@@ -233,8 +233,8 @@ int C3600_SysReset(int32_t sysid, int32_t hard, int32_t maxtime)
     return ERR_OK;
 }
 
-/* Mono frees the returned string with free(), so it comes from malloc. */
-char *C3600_GetErrorString(int32_t errcode)
+/* The message is a fixed string that the caller must not free. */
+const char *C3600_GetErrorString(int32_t errcode)
 {
     const char *text;
 
@@ -263,5 +263,5 @@ char *C3600_GetErrorString(int32_t errcode)
     case ERR_INTERNAL: text = "Internal error"; break;
     default: text = "Unknown error"; break;
     }
-    return strdup(text);
+    return text;
 }

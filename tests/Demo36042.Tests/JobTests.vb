@@ -70,6 +70,7 @@ Public Class JobTests
             Assert.False(h.Form.PnlSystem.Enabled)
             Assert.False(h.Form.Grp_A_0.Enabled)
             Assert.False(h.Form.BtnResetSystem.Enabled)
+            Assert.Equal("Open", h.Form.BtnOpenCloseSys.Text)
         End Using
     End Sub
 
@@ -165,6 +166,16 @@ Public Class JobTests
             Assert.InRange(h.Form.pb_Corona_A_0.Value, 1, 1000)
             Assert.Equal(0, h.Form.pb_Corona_A_1.Value)
         End Using
+        ' Steady 15 uA holds Accelerator 1 at 300; an unmetered Accelerator 2 after it leaves that bar alone.
+        Using h As New Harness(Harness.TwoClusters.Replace("1e8 0 0 0", "1e8 0.002 1500 1"))
+            h.Open()
+            h.PumpUntil(Function() h.Form.pb_Corona_A_1.Value > 0 AndAlso h.Form.pb_Corona_A_1.Value < 150)
+            For Each meter In {h.Form.chkMeterScan_B_0, h.Form.chkMeterScan_F_0, h.Form.chkMeterScan_A_1}
+                meter.Checked = False
+            Next
+            h.Pump(500)
+            Assert.Equal(300, h.Form.pb_Corona_A_0.Value)
+        End Using
     End Sub
 
     ''' <summary>Ticks Accelerator 1's Log box, answers setup_log with logFile and ticksPerLog, and waits for lines lines.</summary>
@@ -192,12 +203,18 @@ Public Class JobTests
                 Assert.Equal({"1500", "15"}, lines(1).Split(" "c).Where(Function(s) s <> "").ToArray())
                 Assert.Equal(3, lines.Length)
 
+                ' Ticks that are not a number keep the 3 set before.
+                StartLog(h, logFile & "2", "abc", 1)
+                h.Form.cb_Log_A_0.Checked = False
+                Assert.EndsWith("3 times averaged, 0seconds period", File.ReadAllLines(logFile & "2")(0))
+
                 Dim cancel As New DialogAnswer("Cancel")
                 h.Form.cb_Log_B_0.Checked = True
                 Assert.False(h.Form.cb_Log_B_0.Checked)
             End Using
         Finally
             File.Delete(logFile)
+            File.Delete(logFile & "2")
         End Try
     End Sub
 
