@@ -32,7 +32,7 @@ Partial Public Class Demo_3604_2
       setpoint = setpoint / AMP2SCROLL_BAR_RANGE
     End If
 
-    errcode = c3600.C3600_SetOutput(0, setpoint_type, type_index, setpoint, bitstring, -1)
+    errcode = c3600.C3600_SetOutput(sysid, setpoint_type, type_index, setpoint, bitstring, c3600.INFINITE_WAIT)
     If errcode <> 0 Then MsgBox("Error setting output: (" & CStr(errcode) & ") " & Runtime.InteropServices.Marshal.PtrToStringAnsi(c3600.C3600_GetErrorString(errcode)), MsgBoxStyle.Exclamation, "Error")
 
   End Sub
@@ -46,7 +46,7 @@ Partial Public Class Demo_3604_2
 
     If sysdev_list(devnum).valid = 0 Then Exit Sub
 
-    errcode = c3600.C3600_GetOutput(0, sysdev_list(devnum).dev.devtype, sysdev_list(devnum).dev.type_index, data, rawdata, enable, -1)
+    errcode = c3600.C3600_GetOutput(sysid, sysdev_list(devnum).dev.devtype, sysdev_list(devnum).dev.type_index, data, rawdata, enable, c3600.INFINITE_WAIT)
 
     ' init keeps chkOutputEnableChanged from sending the state straight back.
     init = init + 1

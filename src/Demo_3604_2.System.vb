@@ -19,9 +19,9 @@ Partial Public Class Demo_3604_2
 		portName = Mid(CType(ComPortList.SelectedItem, String), 4)
 		portnum = CInt(Val(portName) - 1)
 
-		status = c3600.C3600_OpenSystem(0, portnum, -1)
+		status = c3600.C3600_OpenSystem(sysid, portnum, c3600.INFINITE_WAIT)
 		If status = 0 Then
-			status = c3600.C3600_GetSysConfig(0, syscfg, is_valid_syscfg, -1)
+			status = c3600.C3600_GetSysConfig(sysid, syscfg, is_valid_syscfg, c3600.INFINITE_WAIT)
 
 			' Two clusters need the second column of groups, so the form is twice as wide.
 			If syscfg.num_clusters = 2 Then
@@ -38,7 +38,7 @@ Partial Public Class Demo_3604_2
 
 				' Devices are read until the call fails; the close and monitor loops only visit
 				' sysdev_list entries 0 to 15.
-				While c3600.C3600_GetDevConfig(0, devnum, devcfg, power, -1) = 0
+				While c3600.C3600_GetDevConfig(sysid, devnum, devcfg, power, c3600.INFINITE_WAIT) = 0
 					Dim addrstring, suppressor As String
 
 					Dim cluster As Integer
@@ -305,7 +305,7 @@ Partial Public Class Demo_3604_2
 		Dim i As Integer
 
 		EnableGui(False)
-		c3600.C3600_CloseSystem(0)
+		c3600.C3600_CloseSystem(sysid)
 
 		' Clearing valid makes the monitor tick skip every device after the system is closed.
 		For i = 0 To 15
@@ -328,11 +328,10 @@ Partial Public Class Demo_3604_2
 	End Sub
 
 	Private Sub BtnResetSystem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnResetSystem.Click
-		c3600.C3600_SysReset(0, 0, -1)
+		c3600.C3600_SysReset(sysid, 0, c3600.INFINITE_WAIT)
 	End Sub
 
 	Private Sub BtnAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAbout.Click
-		Dim i As MsgBoxResult
 		Dim txt As String
 		Dim vers As String = ""
 		Dim apivers As String = ""
@@ -345,16 +344,16 @@ Partial Public Class Demo_3604_2
 		rev = ApiVersion And &HFFFF
 		apivers = maj.ToString & "." & min.ToString & "." & rev.ToString
 
-		maj = 1
-		min = 3
-		rev = 0
+		maj = APP_VERSION_MAJOR
+		min = APP_VERSION_MINOR
+		rev = APP_VERSION_BUILD
 		vers = maj.ToString & "." & min.ToString & "." & rev.ToString
 
 		txt = "RENDAREN" & vbCrLf & _
 		  "  Demo_3604_2 version : " & vers & vbCrLf & _
 		  "  mid-3600 DLL API version : " & apivers & vbCrLf
 
-		i = MessageBox.Show(txt, "About", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+		MessageBox.Show(txt, "About", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 	End Sub
 
 #Region "FORM INITIALIZATION CALLS"
@@ -619,9 +618,9 @@ Partial Public Class Demo_3604_2
 				If sysdev_list(devnum).cb_meteren.Checked Then
 					devconfig = sysdev_list(devnum).dev
 
-					c3600.C3600_GetMeter(0, devconfig.devtype, devconfig.type_index, 0, Volts, 0, -1)
-					c3600.C3600_GetMeter(0, devconfig.devtype, devconfig.type_index, 1, Amps, 0, -1)
-					c3600.C3600_GetMeter(0, devconfig.devtype, devconfig.type_index, 2, DegC, IntPtr.Zero, -1)
+					c3600.C3600_GetMeter(sysid, devconfig.devtype, devconfig.type_index, c3600.METER_V, Volts, 0, c3600.INFINITE_WAIT)
+					c3600.C3600_GetMeter(sysid, devconfig.devtype, devconfig.type_index, c3600.METER_I, Amps, 0, c3600.INFINITE_WAIT)
+					c3600.C3600_GetMeter(sysid, devconfig.devtype, devconfig.type_index, c3600.METER_T, DegC, 0, c3600.INFINITE_WAIT)
 
 					CalcAverageMeterReadings(devnum, sysdev_list(devnum), Volts, Amps, DegC, avgVolts, avgAmps, avgDegC)
 
