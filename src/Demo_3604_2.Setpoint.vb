@@ -11,7 +11,7 @@ Partial Public Class Demo_3604_2
     ' when the timer goes off, program the setpoint
     Dim setpoint_type As c3600.DEVTYPE
     Dim errcode As Int32
-    Dim bitstring As Int32
+    Dim enable As Int32
     Dim setpoint As Double
     Dim type_index As Int32
 
@@ -23,16 +23,16 @@ Partial Public Class Demo_3604_2
     '
     setpoint_type = sysdev_list(devnum).dev.devtype
     type_index = sysdev_list(devnum).dev.type_index
-    setpoint = CDbl(sysdev_list(devnum).sb_setpoint.Value)
+    setpoint = sysdev_list(devnum).sb_setpoint.Value
     ' Converting Checked to Int32 gives -1 when on and 0 when off.
-    bitstring = CType(sysdev_list(devnum).cb_outen.Checked, Int32)
+    enable = CType(sysdev_list(devnum).cb_outen.Checked, Int32)
     If (sysdev_list(devnum).dev.setpoint_type = c3600.SIGTYPE.AMPS) Then
       ' Amp setpoints are held on the scroll bar in scaled units. For example, with a range of
       ' 1000, a bar value of 2500 sends 2.5.
       setpoint = setpoint / AMP2SCROLL_BAR_RANGE
     End If
 
-    errcode = c3600.C3600_SetOutput(sysid, setpoint_type, type_index, setpoint, bitstring, c3600.INFINITE_WAIT)
+    errcode = c3600.C3600_SetOutput(sysid, setpoint_type, type_index, setpoint, enable, c3600.INFINITE_WAIT)
     If errcode <> 0 Then MsgBox("Error setting output: (" & CStr(errcode) & ") " & Runtime.InteropServices.Marshal.PtrToStringAnsi(c3600.C3600_GetErrorString(errcode)), MsgBoxStyle.Exclamation, "Error")
 
   End Sub

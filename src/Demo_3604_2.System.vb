@@ -7,7 +7,7 @@ Partial Public Class Demo_3604_2
 	Inherits System.Windows.Forms.Form
 
 	Private Function OpenSystem() As Boolean
-		Dim power, maxsetting, minsetting As Integer
+		Dim is_valid_devcfg, maxsetting, largestep As Integer
 		Dim portName As String
 		Dim portnum, status, devnum As Integer
 		Dim devcfg As c3600.DEV_CONFIG = New c3600.DEV_CONFIG()
@@ -38,7 +38,7 @@ Partial Public Class Demo_3604_2
 
 				' Devices are read until the call fails; the close and monitor loops only visit
 				' sysdev_list entries 0 to 15.
-				While c3600.C3600_GetDevConfig(sysid, devnum, devcfg, power, c3600.INFINITE_WAIT) = 0
+				While c3600.C3600_GetDevConfig(sysid, devnum, devcfg, is_valid_devcfg, c3600.INFINITE_WAIT) = 0
 					Dim addrstring, suppressor As String
 
 					Dim cluster As Integer
@@ -62,27 +62,27 @@ Partial Public Class Demo_3604_2
 						sysdev_list(devnum).dev = devcfg
 
 						If devcfg.type_index = 0 Then
-							ChkValidDevConfig_A_0.Checked = power
+							ChkValidDevConfig_A_0.Checked = is_valid_devcfg
 
 							sysdev_list(devnum).sb_setpoint = scrollSetpoint_A_0
 
 							If devcfg.setpoint_type = c3600.SIGTYPE.VOLTS Then
 								LblIMeterUnits_A_0.Text = "uA"
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
 								' A ScrollBar can only be dragged to Maximum - LargeChange + 1, so
 								' adding LargeChange - 1 makes the full range reachable, e.g. max
 								' 3000 gives LargeChange 30, Maximum 3029, top value 3000.
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + minsetting - 1)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + largestep - 1)
 							Else
 								LblIMeterUnits_A_0.Text = "A"
 								' Amps are multiplied by AMP2SCROLL_BAR_RANGE so fractional amps
 								' map to whole scroll positions; the displays divide it back out.
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + minsetting - 1)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + largestep - 1)
 							End If
 
 							scrollSetpoint_A_0.Maximum = maxsetting
-							scrollSetpoint_A_0.LargeChange = minsetting
+							scrollSetpoint_A_0.LargeChange = largestep
 							scrollSetpoint_A_0.SmallChange = 1
 
 							sysdev_list(devnum).cb_outen = chkOutputEnable_A_0
@@ -102,22 +102,22 @@ Partial Public Class Demo_3604_2
 							If (syscfg.num_clusters = 1) Then
 								sysdev_list(devnum).valid = 0
 							Else
-								ChkValidDevConfig_A_1.Checked = power
+								ChkValidDevConfig_A_1.Checked = is_valid_devcfg
 
 								sysdev_list(devnum).sb_setpoint = scrollSetpoint_A_1
 
 								If devcfg.setpoint_type = c3600.SIGTYPE.VOLTS Then
 									LblIMeterUnits_A_1.Text = "uA"
-									minsetting = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
-									maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + minsetting - 1)
+									largestep = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
+									maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + largestep - 1)
 								Else
 									LblIMeterUnits_A_1.Text = "A"
-									minsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
-									maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + minsetting - 1)
+									largestep = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
+									maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + largestep - 1)
 								End If
 
 								scrollSetpoint_A_1.Maximum = maxsetting
-								scrollSetpoint_A_1.LargeChange = minsetting
+								scrollSetpoint_A_1.LargeChange = largestep
 								scrollSetpoint_A_1.SmallChange = 1
 
 								sysdev_list(devnum).cb_outen = chkOutputEnable_A_1
@@ -140,22 +140,22 @@ Partial Public Class Demo_3604_2
 						sysdev_list(devnum).dev = devcfg
 
 						If devcfg.type_index = 0 Then
-							ChkValidDevConfig_B_0.Checked = power
+							ChkValidDevConfig_B_0.Checked = is_valid_devcfg
 
 							sysdev_list(devnum).sb_setpoint = scrollSetpoint_B_0
 
 							If devcfg.setpoint_type = c3600.SIGTYPE.VOLTS Then
 								LblIMeterUnits_B_0.Text = "uA"
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + minsetting - 1)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + largestep - 1)
 							Else
 								LblIMeterUnits_B_0.Text = "A"
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + minsetting - 1)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + largestep - 1)
 							End If
 
 							scrollSetpoint_B_0.Maximum = maxsetting
-							scrollSetpoint_B_0.LargeChange = minsetting
+							scrollSetpoint_B_0.LargeChange = largestep
 							scrollSetpoint_B_0.SmallChange = 1
 
 							sysdev_list(devnum).cb_outen = chkOutputEnable_B_0
@@ -169,22 +169,22 @@ Partial Public Class Demo_3604_2
 							sysdev_list(devnum).TxtLogfileName = ""
 							Grp_B_0.Enabled = True
 						ElseIf devcfg.type_index = 1 Then
-							ChkValidDevConfig_B_1.Checked = power
+							ChkValidDevConfig_B_1.Checked = is_valid_devcfg
 
 							sysdev_list(devnum).sb_setpoint = scrollSetpoint_B_1
 
 							If devcfg.setpoint_type = c3600.SIGTYPE.VOLTS Then
 								LblIMeterUnits_B_1.Text = "uA"
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + minsetting - 1)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + largestep - 1)
 							Else
 								LblIMeterUnits_B_1.Text = "A"
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + minsetting - 1)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + largestep - 1)
 							End If
 
 							scrollSetpoint_B_1.Maximum = maxsetting
-							scrollSetpoint_B_1.LargeChange = minsetting
+							scrollSetpoint_B_1.LargeChange = largestep
 							scrollSetpoint_B_1.SmallChange = 1
 
 							sysdev_list(devnum).cb_outen = chkOutputEnable_B_1
@@ -204,22 +204,22 @@ Partial Public Class Demo_3604_2
 						sysdev_list(devnum).dev = devcfg
 
 						If devcfg.type_index = 0 Then
-							ChkValidDevConfig_F_0.Checked = power
+							ChkValidDevConfig_F_0.Checked = is_valid_devcfg
 
 							sysdev_list(devnum).sb_setpoint = scrollSetpoint_F_0
 
 							If devcfg.setpoint_type = c3600.SIGTYPE.VOLTS Then
 								LblIMeterUnits_F_0.Text = "uA"
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + minsetting - 1)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + largestep - 1)
 							Else
 								LblIMeterUnits_F_0.Text = "A"
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + minsetting - 1)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + largestep - 1)
 							End If
 
 							scrollSetpoint_F_0.Maximum = maxsetting
-							scrollSetpoint_F_0.LargeChange = minsetting
+							scrollSetpoint_F_0.LargeChange = largestep
 							scrollSetpoint_F_0.SmallChange = 1
 
 							sysdev_list(devnum).cb_outen = chkOutputEnable_F_0
@@ -233,22 +233,22 @@ Partial Public Class Demo_3604_2
 							sysdev_list(devnum).TxtLogfileName = ""
 							Grp_F_0.Enabled = True
 						ElseIf devcfg.type_index = 1 Then
-							ChkValidDevConfig_F_1.Checked = power
+							ChkValidDevConfig_F_1.Checked = is_valid_devcfg
 
 							sysdev_list(devnum).sb_setpoint = scrollSetpoint_F_1
 
 							If devcfg.setpoint_type = c3600.SIGTYPE.VOLTS Then
 								LblIMeterUnits_F_1.Text = "uA"
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + minsetting - 1)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max / 100)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max + largestep - 1)
 							Else
 								LblIMeterUnits_F_1.Text = "A"
-								minsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
-								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + minsetting - 1)
+								largestep = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE / 100)
+								maxsetting = CInt(devcfg.range(devcfg.setpoint_type).max * AMP2SCROLL_BAR_RANGE + largestep - 1)
 							End If
 
 							scrollSetpoint_F_1.Maximum = maxsetting
-							scrollSetpoint_F_1.LargeChange = minsetting
+							scrollSetpoint_F_1.LargeChange = largestep
 							scrollSetpoint_F_1.SmallChange = 1
 
 							sysdev_list(devnum).cb_outen = chkOutputEnable_F_1
@@ -715,7 +715,7 @@ Partial Public Class Demo_3604_2
 
 		setpt = sysdev_list(devnum).sb_setpoint.Value
 
-		If sysdev_list(devnum).dev.setpoint_type = c3600.SIGTYPE.AMPS Then setpt = CDbl(setpt / AMP2SCROLL_BAR_RANGE)
+		If sysdev_list(devnum).dev.setpoint_type = c3600.SIGTYPE.AMPS Then setpt = setpt / AMP2SCROLL_BAR_RANGE
 		sysdev_list(devnum).LblSetpoint.Text = setpt.ToString
 
 		If init = 0 Then 'to prevent an infinite loop, dont write setpoint while initing from config
