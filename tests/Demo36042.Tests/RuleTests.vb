@@ -1,7 +1,7 @@
 Imports Demo_3604_2
 Imports Demo_3604_2.c3600
 
-''' <summary>The rules and branches that the jobs rest on.</summary>
+''' <summary>The rules and branches that the window's tasks rest on.</summary>
 Public Class RuleTests
 
     <Fact>

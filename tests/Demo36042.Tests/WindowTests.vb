@@ -1,7 +1,7 @@
 Imports Demo_3604_2.c3600
 
-''' <summary>One test a job, through the program's own form and the stand-in library.</summary>
-Public Class JobTests
+''' <summary>One test for each task of the window, through the program's own form and the stand-in library.</summary>
+Public Class WindowTests
 
     <Fact>
     Public Sub ProgramStartsAndStaysUp()
